@@ -30,7 +30,7 @@ Partial Public Class PharmacyStore_StorReqSearch
                 ' Runs on every load so the chosen requisition stays highlighted after each
                 ' postback. The value is JavaScript-encoded so it cannot end the quoted selector
                 ' early.
-                Dim scriptText = String.Format("$('#tblRequestionList').find('input[value=""{0}""]').parent().parent().find('tr').addClass('active');", HttpUtility.JavaScriptStringEncode(hdnActive.Value))
+                Dim scriptText = String.Format("$('#div1').find('input[value=""{0}""]').closest('tr').addClass('active');", HttpUtility.JavaScriptStringEncode(hdnActive.Value))
                 _genFn.RunScript(Me, scriptText, True)
             End If
             ' Reruns the client checks on every load so the search fields shown still match the

@@ -9,6 +9,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     Public Class pharmacystore_storerequesitionsearch_aspx
         Inherits Global.PharmacyStore_StorReqSearch
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/PharmacyStore/StoreRequesitionSearch.aspx"
@@ -589,7 +590,7 @@ Namespace ASP
             summary.TemplateControl = Me
             summary.ID = "SummaryDiv"
             Dim attributes As IAttributeAccessor = summary
-            attributes.SetAttribute("style", "width:100%;height:100%; background-color:white;margin-top:36px;   padding: 3px;" & vbCrLf & "    width: 100%; box-sizing:border-box;")
+            attributes.SetAttribute("style", "width:100%;height:100%; background-color:white;margin-top:36px;   padding: 3px;" & vbCrLf & "    box-sizing:border-box;")
             Dim parser As IParserAccessor = summary
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    " & vbCrLf & "                   " & vbCrLf & "                            "))
             parser.AddParsedSubObject(BuildControlddlSearchType())
