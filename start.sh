@@ -26,12 +26,12 @@ cp node_modules/jquery/dist/jquery.min.js src/Content/
 cp node_modules/jquery-ui/dist/jquery-ui.min.js stubs/Calendar.js src/Include/JS/
 
 pkill -f fastcgi-mono-server4 || true
-nginx -p "$PWD/" -c deploy/nginx.conf -s quit 2>/dev/null || true
-setsid nohup fastcgi-mono-server4 /applications=/:"$PWD/src" /socket=tcp:127.0.0.1:9000 >/tmp/pharmacystore-fastcgi.log 2>&1 &
-sleep 1
+nginx -p "$PWD/" -c deploy/nginx.conf -s stop 2>/dev/null || true
+while pgrep -f 'fastcgi-mono-server4|deploy/nginx.conf' >/dev/null; do sleep 0.5; done
+rm -f /tmp/pharmacystore-fastcgi.sock
+setsid nohup fastcgi-mono-server4 /applications=/:"$PWD/src" /socket=unix:/tmp/pharmacystore-fastcgi.sock >/tmp/pharmacystore-fastcgi.log 2>&1 &
+timeout 60 bash -c 'until [ -S /tmp/pharmacystore-fastcgi.sock ]; do sleep 0.5; done'
+chmod 666 /tmp/pharmacystore-fastcgi.sock
 nginx -p "$PWD/" -c deploy/nginx.conf
-for attempt in $(seq 60); do
-    curl -sf -o /dev/null http://127.0.0.1:8080/Login.aspx && break
-    sleep 1
-done
+timeout 60 bash -c 'until curl -sf -o /dev/null http://127.0.0.1:8080/Login.aspx; do sleep 1; done'
 echo "Serving http://127.0.0.1:8080/PharmacyStore/StoreRequesitionSearch.aspx"

@@ -2,6 +2,8 @@
 // search fields and presses the hidden server buttons (BtnSearchTemp, btnClearTemp, btnFind).
 document.write('<script src="../Content/jquery.min.js" type="text/javascript"><\/script>');
 
+var dateFields = '#txtReqSitionDateFrom, #txtReqSitionDateTo, #lblFromDate, #lblToDate';
+
 function formatDate(day) {
     return ('0' + day.getDate()).slice(-2) + '/' + ('0' + (day.getMonth() + 1)).slice(-2) + '/' + day.getFullYear();
 }
@@ -9,7 +11,7 @@ function formatDate(day) {
 // One to Five Days fill From with today less N-1 days and To with today; Period shows the date boxes.
 function checkDuration() {
     var duration = $('#ddlSearchDuration').val();
-    $('#txtReqSitionDateFrom, #txtReqSitionDateTo, #lblFromDate, #lblToDate').toggle(duration == 'DT');
+    $(dateFields).toggle(duration == 'DT');
     if (duration != 'DT') {
         var day = new Date();
         $('#txtReqSitionDateTo').val(formatDate(day));
@@ -24,7 +26,7 @@ function checkSearchType() {
     $('#txtRequesitionNo').toggle(byNumber);
     $('#ddlSearchDuration, label[for=ddlSearchDuration]').toggle(!byNumber);
     if (byNumber) {
-        $('#txtReqSitionDateFrom, #txtReqSitionDateTo, #lblFromDate, #lblToDate').hide();
+        $(dateFields).hide();
     }
 }
 
