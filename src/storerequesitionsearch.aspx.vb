@@ -66,7 +66,7 @@ Partial Public Class PharmacyStore_StorReqSearch
 
     Protected Sub btnClearTemp_ServerClick(sender As Object, e As EventArgs) Handles btnClearTemp.ServerClick
         clearRepeated()
-        _genFn.RunScript(Me, " $('#txtRequesitionNo').val(' ');", True)
+        _genFn.RunScript(Me, " $('#txtRequesitionNo').val('');", True)
         txtReqSitionDateFrom.Value = Date.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
         txtReqSitionDateTo.Value = Date.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
     End Sub
