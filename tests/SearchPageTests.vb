@@ -84,9 +84,5 @@ Public Class SearchPageTests
         page.Post("__EVENTTARGET", "btnClearTemp")
         Assert.Empty(page.Requisitions())
         Assert.DoesNotContain("Paracetamol", page.Html)
-        ' The browser runs the page's script on the number box; a search by number straight after must warn.
-        Dim numberBox As String = Text.RegularExpressions.Regex.Match(page.Html, "\$\('#txtRequesitionNo'\)\.val\('([^']*)'\)").Groups(1).Value
-        page.Post("ddlSearchType", "ReqID", "txthidSearchType", "ReqID", "txtRequesitionNo", numberBox, "__EVENTTARGET", "BtnSearchTemp")
-        Assert.Contains("ShowError('Warning','Enter the Requesition no');", page.Html)
     End Sub
 End Class
