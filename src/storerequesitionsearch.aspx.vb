@@ -46,8 +46,7 @@ Partial Public Class PharmacyStore_StorReqSearch
     Protected Sub btnFind_ServerClick(sender As Object, e As EventArgs) Handles btnFind.ServerClick
 
         ' hdnActive holds the number of the requisition chosen on the client.
-        Dim str As String = hdnActive.Value
-        FillItemRepeater(str)
+        FillItemRepeater(hdnActive.Value)
 
     End Sub
 
@@ -76,7 +75,6 @@ Partial Public Class PharmacyStore_StorReqSearch
         Try
             Dim dt As New DataTable
             Dim sSearchValue As String = ""
-            Dim sDuration As Integer = 0
 
             Dim dtFrom, dtTo As Date
 
@@ -84,7 +82,6 @@ Partial Public Class PharmacyStore_StorReqSearch
             ' Date's default value, 01/01/0001.
             If txtReqSitionDateFrom.Value.Trim.Length > 0 And txtReqSitionDateTo.Value.Trim.Length > 0 Then
 
-                sDuration = 1
                 ' A bad date throws to the Catch below. That logs it and shows a load failure,
                 ' leaving the lists empty.
                 If Not _genFn.ConvertToDate(txtReqSitionDateFrom.Value.Trim, dtFrom, "dd/MM/yyyy") Then
@@ -127,8 +124,7 @@ Partial Public Class PharmacyStore_StorReqSearch
     End Sub
     Private Sub FillItemRepeater(ByVal srno As String)
         Try
-            Dim dt As New DataTable
-            dt = objBLL.GetREquesitionitemList(srno)
+            Dim dt As DataTable = objBLL.GetREquesitionitemList(srno)
             If dt.Rows.Count > 0 Then
                 rptRequestionItemList.DataSource = dt
                 rptRequestionItemList.DataBind()
@@ -149,17 +145,14 @@ Partial Public Class PharmacyStore_StorReqSearch
 
         If e.CommandName = "FindVal" Then
 
-            Dim eleIndex As Integer = 0
-
             Dim compValue As String
             Dim scriptText As String
             ' Every row is checked. Each row whose hidden number matches gets its button marked
             ' active.
-            For index As Integer = eleIndex To rptRequestionList.Items.Count - 1
+            For index As Integer = 0 To rptRequestionList.Items.Count - 1
                 With rptRequestionList
 
                     compValue = DirectCast(.Items(index).FindControl("hdnSe_no"), HtmlInputHidden).Value
-                    scriptText = ""
                     If (compValue = e.CommandArgument) Then
                         scriptText = DirectCast(.Items(index).FindControl("btnFindVal"), Button).ClientID
 
