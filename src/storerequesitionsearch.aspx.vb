@@ -59,12 +59,12 @@ Partial Public Class PharmacyStore_StorReqSearch
             Exit Sub
         End If
         ' Clears both lists first so no item list from an earlier selection remains.
-        clearRepeated()
+        clearRepeaters()
         FillRepeater()
     End Sub
 
     Protected Sub btnClearTemp_ServerClick(sender As Object, e As EventArgs) Handles btnClearTemp.ServerClick
-        clearRepeated()
+        clearRepeaters()
         _genFn.RunScript(Me, " $('#txtRequesitionNo').val('');", True)
         txtReqSitionDateFrom.Value = Date.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
         txtReqSitionDateTo.Value = Date.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
@@ -122,9 +122,9 @@ Partial Public Class PharmacyStore_StorReqSearch
             _genFn.RunScript(Me, "ShowError('Warning','Failed to load List ');", True)
         End Try
     End Sub
-    Private Sub FillItemRepeater(ByVal srno As String)
+    Private Sub FillItemRepeater(ByVal srcSlno As String)
         Try
-            Dim dt As DataTable = objBLL.GetREquesitionitemList(srno)
+            Dim dt As DataTable = objBLL.GetREquesitionitemList(srcSlno)
             If dt.Rows.Count > 0 Then
                 rptRequestionItemList.DataSource = dt
                 rptRequestionItemList.DataBind()
@@ -146,7 +146,7 @@ Partial Public Class PharmacyStore_StorReqSearch
         If e.CommandName = "FindVal" Then
 
             Dim compValue As String
-            Dim scriptText As String
+            Dim buttonClientId As String
             ' Every row is checked. Each row whose hidden number matches gets its button marked
             ' active.
             For index As Integer = 0 To rptRequestionList.Items.Count - 1
@@ -154,9 +154,9 @@ Partial Public Class PharmacyStore_StorReqSearch
 
                     compValue = DirectCast(.Items(index).FindControl("hdnSe_no"), HtmlInputHidden).Value
                     If (compValue = e.CommandArgument) Then
-                        scriptText = DirectCast(.Items(index).FindControl("btnFindVal"), Button).ClientID
+                        buttonClientId = DirectCast(.Items(index).FindControl("btnFindVal"), Button).ClientID
 
-                        _genFn.RunScript(Me, "setactive('" & scriptText & "');", True)
+                        _genFn.RunScript(Me, "setactive('" & buttonClientId & "');", True)
 
                     End If
 
@@ -170,7 +170,7 @@ Partial Public Class PharmacyStore_StorReqSearch
         End If
     End Sub
 
-    Public Sub clearRepeated()
+    Public Sub clearRepeaters()
         rptRequestionList.DataSource = Nothing
         rptRequestionList.DataBind()
 
