@@ -359,7 +359,7 @@ Namespace ASP
             Dim literal As DataBoundLiteralControl = DirectCast(sender, DataBoundLiteralControl)
             Dim item As RepeaterItem = DirectCast(literal.BindingContainer, RepeaterItem)
             Dim dateFunctions As New GenFunction()
-            literal.SetDataBoundString(0, Convert.ToString(dateFunctions.GetDateString(CDate(item.DataItem("SRD_DATE")), "dd/MM/yyyy"), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(0, dateFunctions.GetDateString(CDate(item.DataItem("SRD_DATE")), "dd/MM/yyyy"))
             Dim description As String = HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("OUC_DESC"), CultureInfo.CurrentCulture))
             Dim request As String = HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("SRC_REQUEST"), CultureInfo.CurrentCulture))
             literal.SetDataBoundString(1, description)
@@ -384,7 +384,7 @@ Namespace ASP
         Public Sub BindCloseImage(sender As Object, e As EventArgs)
             Dim image As ImageButton = DirectCast(sender, ImageButton)
             Dim item As RepeaterItem = DirectCast(image.BindingContainer, RepeaterItem)
-            image.Visible = CBool(If(item.DataItem("SRC_CLOSE") = "Y", "true", "false"))
+            image.Visible = (item.DataItem("SRC_CLOSE") = "Y")
         End Sub
 
         Private Function BuildCancelImage() As ImageButton
@@ -401,7 +401,7 @@ Namespace ASP
         Public Sub BindCancelImage(sender As Object, e As EventArgs)
             Dim image As ImageButton = DirectCast(sender, ImageButton)
             Dim item As RepeaterItem = DirectCast(image.BindingContainer, RepeaterItem)
-            image.Visible = CBool(If(item.DataItem("SRC_CANCEL") = "Y", "true", "false"))
+            image.Visible = (item.DataItem("SRC_CANCEL") = "Y")
         End Sub
 
         Private Function BuildFindValButton() As Button
@@ -502,7 +502,7 @@ Namespace ASP
             Dim literal As DataBoundLiteralControl = DirectCast(sender, DataBoundLiteralControl)
             Dim item As RepeaterItem = DirectCast(literal.BindingContainer, RepeaterItem)
             literal.SetDataBoundString(0, Convert.ToString(item.ItemIndex + 1, CultureInfo.CurrentCulture))
-            literal.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(StrConv(CStr(item.DataItem("ITC_DESC")), VbStrConv.ProperCase), CultureInfo.CurrentCulture)))
+            literal.SetDataBoundString(1, HttpUtility.HtmlEncode(StrConv(CStr(item.DataItem("ITC_DESC")), VbStrConv.ProperCase)))
             literal.SetDataBoundString(2, HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("SRN_QTY"), CultureInfo.CurrentCulture)))
             literal.SetDataBoundString(3, HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("SRN_SUPQTY"), CultureInfo.CurrentCulture)))
             literal.SetDataBoundString(4, HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("SRN_SUPQTY"), CultureInfo.CurrentCulture)))
@@ -525,7 +525,7 @@ Namespace ASP
         Public Sub BindDepAuthImage(sender As Object, e As EventArgs)
             Dim image As ImageButton = DirectCast(sender, ImageButton)
             Dim item As RepeaterItem = DirectCast(image.BindingContainer, RepeaterItem)
-            image.Visible = CBool(If(item.DataItem("SRD_DEPAUTH") = "Y", "true", "false"))
+            image.Visible = (item.DataItem("SRD_DEPAUTH") = "Y")
         End Sub
 
         Private Function BuildGenAuthCell() As DataBoundLiteralControl
@@ -556,7 +556,7 @@ Namespace ASP
         Public Sub BindGenAuthImage(sender As Object, e As EventArgs)
             Dim image As ImageButton = DirectCast(sender, ImageButton)
             Dim item As RepeaterItem = DirectCast(image.BindingContainer, RepeaterItem)
-            image.Visible = CBool(If(item.DataItem("SRD_GENAUTH") = "Y", "true", "false"))
+            image.Visible = (item.DataItem("SRD_GENAUTH") = "Y")
         End Sub
 
         Private Sub BuildItemListItem(container As Control)
