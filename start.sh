@@ -12,7 +12,7 @@ if [ -n "$missing" ]; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends $missing
 fi
 
-service postgresql start
+pg_isready -q || service postgresql start
 runuser -u postgres -- psql -qtAc "SELECT 1 FROM pg_roles WHERE rolname = 'pharmacystore'" | grep -q 1 ||
     runuser -u postgres -- psql -qc "CREATE ROLE pharmacystore LOGIN PASSWORD 'pharmacystore'"
 runuser -u postgres -- psql -qtAc "SELECT 1 FROM pg_database WHERE datname = 'pharmacystore'" | grep -q 1 ||
